@@ -16,6 +16,7 @@ Friend Module Harness
 
     Function MainWindow() As Main
         If window IsNot Nothing Then Return window
+        If IO.Directory.Exists(work) Then IO.Directory.Delete(work, True)
         IO.Directory.CreateDirectory(work)
         IO.File.WriteAllText(IO.Path.Combine(work, "explorer"), "#!/bin/sh" & vbLf & "echo ""$*"" >> """ & explorerLog & """" & vbLf)
         Process.Start("chmod", "+x """ & IO.Path.Combine(work, "explorer") & """").WaitForExit()
@@ -112,4 +113,20 @@ Friend Module Harness
         Next
         IO.File.WriteAllBytes(path, builder.Build())
     End Sub
+
+    ''' <summary>Starts stubs/update-server serving version on port, once it answers.</summary>
+    Function UpdateServer(ByVal version As String, ByVal port As Integer) As Process
+        Dim script As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/update-server")
+        UpdateServer = Process.Start("sh", """" & script & """ " & version & " " & port)
+        For i As Integer = 1 To 100
+            Try
+                Using web As New Net.WebClient
+                    If web.DownloadString("http://127.0.0.1:" & port & "/version.txt").Trim = version Then Exit Function
+                End Using
+            Catch ex As Net.WebException
+                Thread.Sleep(100)
+            End Try
+        Next
+        Throw New TimeoutException("The update server did not answer.")
+    End Function
 End Module

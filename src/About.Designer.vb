@@ -31,7 +31,7 @@ Partial Class About
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "About"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "About PDF to HTML"
         Me.ResumeLayout(False)
     End Sub

@@ -12,7 +12,7 @@ Imports UglyToad.PdfPig.Writer
 Friend Module Harness
     Private window As Main
     Private ReadOnly work As String = IO.Path.Combine(IO.Path.GetTempPath(), "pdf2html-tests")
-    Private ReadOnly explorerLog As String = IO.Path.Combine(work, "explorer.log")
+    Friend ReadOnly explorerLog As String = IO.Path.Combine(work, "explorer.log")
 
     Function MainWindow() As Main
         If window IsNot Nothing Then Return window

@@ -11,7 +11,7 @@ Public Class MainTests
                 w.tlv.Items.Clear()
                 w.rbSame.Checked = True
             End Sub)
-        Opened()
+        File.Delete(explorerLog)
     End Sub
 
     Private Function Rows() As String()

@@ -196,7 +196,7 @@ Partial Public Class Main
                         ' A name counts as plain only if every character code is between 1 and
                         ' 128; any other name is written as "output.html" and then numbered below
                         ' if that file exists.
-                        If Asc(chr) > 128 Or Asc(chr) < 1 Then
+                        If AscW(chr) > 128 Or AscW(chr) < 1 Then
                             pureASCII = False
                             Exit For
                         End If

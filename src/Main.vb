@@ -220,10 +220,10 @@ Partial Public Class Main
                         ' Drops the 5-character ".html" and tries "-0" up to "-9999", so if
                         ' "a.html" exists the result goes to "a-0.html". If all 10000 are taken,
                         ' fn keeps the existing name.
-                        Dim fnOts As String = fn.Substring(0, fn.Length - 5)
+                        Dim fnWithoutExt As String = fn.Substring(0, fn.Length - 5)
                         For i As Integer = 0 To 9999
-                            If Not FileIO.FileSystem.FileExists(fnOts & "-" & i.ToString & ".html") Then
-                                fn = fnOts & "-" & i.ToString & ".html"
+                            If Not FileIO.FileSystem.FileExists(fnWithoutExt & "-" & i.ToString & ".html") Then
+                                fn = fnWithoutExt & "-" & i.ToString & ".html"
                                 Exit For
                             End If
                         Next

@@ -176,10 +176,8 @@ Partial Public Class Main
 
     Private Sub Convert()
         Dim fi As IO.FileInfo
-        Dim fn, fpi, fpo As String
+        Dim fn As String
         fn = String.Empty
-        fpi = String.Empty
-        fpo = String.Empty
         For Each lvi As ListViewItem In tlv.Items
             ' Missing PDFs are flagged on every run, whatever the reconvert answer was.
             If Not FileIO.FileSystem.FileExists(lvi.Text) Then
@@ -233,10 +231,7 @@ Partial Public Class Main
                     ' blocks the UI thread. AfterPrompt runs once, after the loop.
                     WaitPrompt("Converting now, please wait...")
                     Try
-                        fpi = lvi.Text
-                        fpo = fn
-
-                        SelfService.PDF_to_HTML_VB6(fpi, fpo)
+                        SelfService.PDF_to_HTML_VB6(lvi.Text, fn)
 
                         ' Success is judged only by the output file existing after the call. Tag
                         ' keeps the full output path while Text shows just the name; a Tag of
